@@ -28,7 +28,7 @@ Public Class Form1
 
     Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Form.ActiveForm.Text = " NCpopis ver." + verse + " -  www.vendor.example "
+        Me.Text = " NCpopis ver." + verse + " -  www.vendor.example "
 
         f2.ShowDialog()
         nactiFonty()
@@ -45,7 +45,7 @@ Public Class Form1
 
         ' The export menus are enabled only when abcde is False.
         If (abcde = False) Then
-            Form.ActiveForm.Text = Form.ActiveForm.Text + " - Licence : " + uziv
+            Me.Text = Me.Text + " - Licence : " + uziv
             MenuItem12.Enabled = True
             MenuItem13.Enabled = True
             MenuItem11.Visible = True
@@ -318,6 +318,11 @@ Public Class Form1
                     poX1 = RR("X") : poY1 = RR("Y") : x2b = xx1 : y2b = yy1
             End Select
         Next
+    End Sub
+    ' Under X without a compositing window manager, the area that a closed dialog covered is
+    ' repainted after the dialog's own regen, so the view is drawn again on every Paint.
+    Private Sub Form1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
+        regen()
     End Sub
     ''' <summary>
     ''' DrawArc throws for zero width or height, and the empty Catch leaves such arcs undrawn.
