@@ -17,5 +17,7 @@ Public Class EditForm
             Case Else : SeleBut = 0
         End Select
         selT = DataGrid1.CurrentRowIndex
+        ' An empty list has no current row (Mono's grid gives 0 for it).
+        If BindingContext(DataGrid1.DataSource, DataGrid1.DataMember).Count = 0 Then selT = -1
     End Sub
 End Class

@@ -439,6 +439,7 @@ Public Class Form1
                 ' cuts.
                 Case 103
                     If cykd > 0 Then
+                        pozice = pozice + 10
                         PrintLine(1, Format$(pozice, "###") & " CALL LBL" & cykl & " REP " & cykd & "/" & cykd)
                     End If
                     ' Z = -1 marks the next rapid as the first of this text, which needs the full
