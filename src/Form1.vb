@@ -266,7 +266,7 @@ Public Class Form1
     ''' <summary>
     ''' Repaints the view from DTVdrahy. Drawing goes straight through CreateGraphics and is not
     ''' kept, so anything covering the form erases it; that is why every dialog and menu action ends
-    ''' with regen. G 0 only moves the pen, and G 1 draws from the last point.
+    ''' with regen, and Paint calls it too. G 0 only moves the pen, and G 1 draws from the last point.
     ''' </summary>
     Sub regen()
         Dim x2b, y2b, uhelA, uhelK As Integer
@@ -320,7 +320,7 @@ Public Class Form1
         Next
     End Sub
     ' Under X without a compositing window manager, the area that a closed dialog covered is
-    ' repainted after the dialog's own regen, so the view is drawn again on every Paint.
+    ' repainted after the action's own regen, so the view is drawn again on every Paint.
     Private Sub Form1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
         regen()
     End Sub

@@ -3,10 +3,15 @@ Public Class EditTest
         Return f.DTVtexty.Cast(Of DataRowView).Select(Function(r) CStr(r("Text"))).ToArray()
     End Function
 
-    <Fact> Public Sub EditaceDruhehoTextuJejZmeniAPrekresli()
+    Private Function SeDvemaTexty() As Form1
         Dim f = Spustit()
         ZadatText(f, "AB")
         ZadatText(f, "CD")
+        Return f
+    End Function
+
+    <Fact> Public Sub EditaceDruhehoTextuJejZmeniAPrekresli()
+        Dim f = SeDvemaTexty()
         Dim vyplneny As String = ""
         SOdpovedmi(Sub() f.Button2.PerformClick(),
                    Sub(e)
@@ -24,9 +29,7 @@ Public Class EditTest
     End Sub
 
     <Fact> Public Sub SmazaniPoPotvrzeni()
-        Dim f = Spustit()
-        ZadatText(f, "AB")
-        ZadatText(f, "CD")
+        Dim f = SeDvemaTexty()
         Dim otazka As String = ""
         SOdpovedmi(Sub() f.MenuItem14.PerformClick(),
                    Sub(e)
