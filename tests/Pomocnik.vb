@@ -68,7 +68,7 @@ Module Pomocnik
         Return okno.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(okno)
     End Function
 
-    ' Calls one of Form1's private members, as its menus and handlers do.
+    ' Calls one of Form1's non-public members (its private subs, or a protected On… handler).
     Public Function Zavolat(ByVal f As Form, ByVal jmeno As String, ByVal ParamArray argumenty() As Object) As Object
         Return f.GetType().GetMethod(jmeno, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, argumenty)
     End Function
