@@ -34,6 +34,9 @@ Public Class TextTest
                                                                             zprava = TextZpravy(m)
                                                                             m.Close()
                                                                         End Sub)
+                       ' Mono keeps the closed message box owned by Texty; its finalizer would
+                       ' reach Texty's freed fonts when the runner unloads the tests.
+                       For Each m In Texty.OwnedForms : m.Dispose() : Next
                        otevreny = Texty.Visible
                        Texty.TextBox4.Text = vyska
                        Texty.Button2.PerformClick()
