@@ -229,6 +229,7 @@ Public Class Form1
     Public Sub clear()
         Dim gr As System.Drawing.Graphics = CreateGraphics()
         gr.Clear(Color.Silver)
+        gr.Dispose()
     End Sub
 
     ''' <summary>
@@ -249,6 +250,7 @@ Public Class Form1
     Public Sub line(ByVal barva As System.Drawing.Pen, ByVal xx1 As Integer, ByVal yy1 As Integer, ByVal xx2 As Integer, ByVal yy2 As Integer)
         Dim gr As System.Drawing.Graphics = CreateGraphics()
         gr.DrawLine(barva, xx1, yy1, xx2, yy2)
+        gr.Dispose()
     End Sub
 
     Public Sub DrawText(ByVal ttt As String, ByVal fontem As Font, ByVal xx1 As Integer, ByVal yy1 As Integer)
@@ -261,6 +263,9 @@ Public Class Form1
         Dim myFormat As StringFormat
         myFormat = New StringFormat()
         gr.DrawString(myString, fontem, myBrush, xx1, yy1, myFormat)
+        myFormat.Dispose()
+        myBrush.Dispose()
+        gr.Dispose()
 
     End Sub
     ''' <summary>
@@ -333,6 +338,7 @@ Public Class Form1
             gr.DrawArc(barva, xxS - polomer, yyS - polomer, 2 * polomer, 2 * polomer, startUhel, uhel)
         Catch
         End Try
+        gr.Dispose()
     End Sub
 
     Public Sub midpoint(ByVal Bm1X As Double, ByVal Bm1Y As Double, ByVal Bm2X As Double, ByVal Bm2Y As Double, ByRef bmX As Double, ByRef bmY As Double)
