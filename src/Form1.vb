@@ -743,7 +743,6 @@ Public Class Form1
                             ' dd is zero or negative for an empty text or one whose characters
                             ' have no width, and pw then keeps the entered value.
                             If dd > 0 Then
-                                Dim ppp As Double
                                 Select Case rowE("poS")
                                     ' Every term of DelkaTextu is proportional to the width
                                     ' factor, so measuring at width 1 and dividing gives the exact
@@ -753,7 +752,7 @@ Public Class Form1
                                     ' For arcs POU1 is the radius and PODL is taken as an angle in
                                     ' degrees, so the target is an arc length. Radius 100 and 90
                                     ' degrees give 157.08.
-                                    Case 1, 2 : ppp = 0 : ppp = 3.141592653589793 * rowE("POU1") / 180 * rowE("PODL") : rowE("pw") = ppp / dd
+                                    Case 1, 2 : rowE("pw") = Math.PI * rowE("POU1") / 180 * rowE("PODL") / dd
                                 End Select
                             End If
                         End If

@@ -60,10 +60,10 @@ Module Module1
         testujDbl = True
     End Function
     Public Function DEGtoRAD(ByVal degree As Double) As Double
-        Return CType(System.Math.PI / 180, Double) * degree
+        Return System.Math.PI / 180 * degree
     End Function
     Public Function RADtoDEG(ByVal radian As Double) As Double
-        Return CType(180 / System.Math.PI, Double) * radian
+        Return 180 / System.Math.PI * radian
     End Function
     Public Sub RotaceBodu(ByVal RcentrX As Double, ByVal RcentrY As Double, ByVal Raduhel As Double, ByRef RbodX As Double, ByRef RbodY As Double)
         Dim xs, ys As Double
