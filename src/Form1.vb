@@ -70,7 +70,7 @@ Public Class Form1
         ProgressBar1.Maximum = 55000
         Try
             FileOpen(2, "fonty.fff", OpenMode.Binary)
-            Dim rd As Byte = New Byte
+            Dim rd As Byte
             Do Until EOF(2)
                 cyk = cyk + 1
                 ' More than 55000 records would push Value past Maximum, which throws and ends in
@@ -169,7 +169,6 @@ Public Class Form1
         Dim rw As DataRow
         Dim RR As DataRow
         Dim cyk As Integer
-        Dim cc As Object
         DataTable2.Clear()
         For cyk = 0 To DTVtexty.Count - 1
             RR = DTVtexty(cyk).Row
@@ -188,8 +187,7 @@ Public Class Form1
             rw("X") = RR("TE5")
             rw("Y") = RR("TE6")
             DataTable2.Rows.Add(rw)
-            cc = RR("poS")
-            Select Case cc
+            Select Case RR("poS")
                 ' PoS 0 is straight text; 1 and 2 are arcs that differ only in vnejsi. For
                 ' straight text POU1 is the rotation angle; for arcs it is the radius and POU2 is
                 ' the start angle.
@@ -256,13 +254,11 @@ Public Class Form1
     Public Sub DrawText(ByVal ttt As String, ByVal fontem As Font, ByVal xx1 As Integer, ByVal yy1 As Integer)
         Dim gr As Graphics
         gr = CreateGraphics()
-        Dim myString As String
-        myString = ttt
         Dim myBrush As SolidBrush
         myBrush = New SolidBrush(Color.Black)
         Dim myFormat As StringFormat
         myFormat = New StringFormat()
-        gr.DrawString(myString, fontem, myBrush, xx1, yy1, myFormat)
+        gr.DrawString(ttt, fontem, myBrush, xx1, yy1, myFormat)
         myFormat.Dispose()
         myBrush.Dispose()
         gr.Dispose()
@@ -902,7 +898,6 @@ Public Class Form1
 
         For cyk = 0 To DTVfont.Count - 1
             RR = DTVfont(cyk).Row
-            GG = DataTable2.NewRow
             If sr < RR("X") Then sr = RR("X")
             ' Font coordinates are bytes. For example, X = 90 at height 10 and width 1 gives (90 /
             ' 4 - 12.5) * 10 / 32 = 3.125. Y uses the same scale without the width factor.
@@ -921,12 +916,7 @@ Public Class Form1
                 Case 2 : xx = -xx
             End Select
             If Not chUhel = 0 Then
-                Dim xxx, yyy As Double
-                Dim XO As Double = 0
-                Dim YO As Double = 0
-                xxx = xx : yyy = yy
-                RotaceBodu(XO, YO, chUhel, xxx, yyy)
-                xx = xxx : yy = yyy
+                RotaceBodu(0, 0, chUhel, xx, yy)
             End If
             xx = xx + chX
             yy = yy + chY

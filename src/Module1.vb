@@ -224,7 +224,6 @@ Module Module1
 
         vysld1 = 0
         Int7_7(Bp2, bbodem, PrskX, PrskY, vysld1)
-        Exit Sub
 
     End Sub
 
