@@ -251,14 +251,14 @@ Public Class Form1
         gr.Dispose()
     End Sub
 
-    Public Sub DrawText(ByVal ttt As String, ByVal fontem As Font, ByVal xx1 As Integer, ByVal yy1 As Integer)
+    Public Sub DrawText(ByVal retezec As String, ByVal fontem As Font, ByVal xx1 As Integer, ByVal yy1 As Integer)
         Dim gr As Graphics
         gr = CreateGraphics()
         Dim myBrush As SolidBrush
         myBrush = New SolidBrush(Color.Black)
         Dim myFormat As StringFormat
         myFormat = New StringFormat()
-        gr.DrawString(ttt, fontem, myBrush, xx1, yy1, myFormat)
+        gr.DrawString(retezec, fontem, myBrush, xx1, yy1, myFormat)
         myFormat.Dispose()
         myBrush.Dispose()
         gr.Dispose()
@@ -401,7 +401,7 @@ Public Class Form1
     ''' </summary>
     Private Sub Heidenhain(ByVal jmenoProgramu As String)
         Dim RR As DataRow
-        Dim ppX As Double
+        Dim posuv As Double
         Dim Celkem As Integer
         Dim Z As Double
         Dim cyk As Integer
@@ -446,7 +446,7 @@ Public Class Form1
                     End If
                     ' Z = -1 marks the next rapid as the first of this text, which needs the full
                     ' retract to velX first.
-                    ppX = RR("X") : cykd = RR("Y") : Z = -1
+                    posuv = RR("X") : cykd = RR("Y") : Z = -1
                     ' With a repeat count the plunge depth is held in Q1: it starts at dCu and is
                     ' lowered by dK on each pass of the label. For example, dCu 0 and dK 0.2 give
                     ' -0.2, then -0.4, and so on.
@@ -504,7 +504,7 @@ Public Class Form1
                             posunz = " L Z" + Format$(dCu - dK, "0.0")
                         End If
                         ' The feed is written as a whole number, Z to 0.1 and X/Y to 0.001.
-                        posunz = posunz & " F" & Format$(ppX, "0")
+                        posunz = posunz & " F" & Format$(posuv, "0")
                         pozice = pozice + 10
                         Print(1, Format$(pozice, "###"))
 
@@ -532,7 +532,7 @@ Public Class Form1
                         Else
                             posunz = " L Z" + Format$(dCu - dK, "0.0")
                         End If
-                        posunz = posunz & " F" & Format$(ppX, "0")
+                        posunz = posunz & " F" & Format$(posuv, "0")
                         pozice = pozice + 10
                         Print(1, Format$(pozice, "###"))
 
@@ -581,7 +581,7 @@ Public Class Form1
 
         jmenoProgramu = jmenoProgramu.ToUpper
         Dim RR As DataRow
-        Dim ppX As Double
+        Dim posuv As Double
         Dim Celkem As Integer
         Dim Z As Double
         Dim cyk As Integer
@@ -614,7 +614,7 @@ Public Class Form1
 
                 Case 101 : velX = RR("X") : velY = RR("Y")
                 Case 102 : dCu = RR("X") : dK = RR("Y")
-                Case 103 : ppX = RR("X") : Z = -1
+                Case 103 : posuv = RR("X") : Z = -1
 
                 Case 0
                     If Not Z = 0 Then
@@ -640,7 +640,7 @@ Public Class Form1
                         PrintLine(1, posunz)
 
                         posunz = " G1 Z" + Format$(dCu - dK, "0.0")
-                        posunz = posunz & " F" & Format$(ppX, "0")
+                        posunz = posunz & " F" & Format$(posuv, "0")
                         pozice = pozice + 10
                         Print(1, "N" + Format$(pozice, "###"))
 
@@ -664,7 +664,7 @@ Public Class Form1
                         posun = posun.Replace(",", ".")
                         PrintLine(1, posun)
                         posunz = " G1 Z" + Format$(dCu - dK, "0.0")
-                        posunz = posunz & " F" & Format$(ppX, "0")
+                        posunz = posunz & " F" & Format$(posuv, "0")
                         pozice = pozice + 10
                         Print(1, "N" + Format$(pozice, "###"))
 
