@@ -403,7 +403,7 @@ Public Class Form1
         Dim RR As DataRow
         Dim posuv As Double
         Dim Celkem As Integer
-        Dim Z As Double
+        Dim prvniPohyb As Double
         Dim cyk As Integer
         Dim cykd As Integer = 0
         Dim cykl As Integer = 0
@@ -428,7 +428,7 @@ Public Class Form1
         Dim posunz As String = ""
 
         pozice = 10
-        Z = 0
+        prvniPohyb = 0
         For cyk = 0 To Celkem
             RR = DTVdrahy(cyk).Row
             G = RR("g")
@@ -444,9 +444,9 @@ Public Class Form1
                         pozice = pozice + 10
                         PrintLine(1, Format$(pozice, "###") & " CALL LBL" & cykl & " REP " & cykd & "/" & cykd)
                     End If
-                    ' Z = -1 marks the next rapid as the first of this text, which needs the full
-                    ' retract to velX first.
-                    posuv = RR("X") : cykd = RR("Y") : Z = -1
+                    ' prvniPohyb = -1 marks the next rapid as the first of this text, which needs
+                    ' the full retract to velX first.
+                    posuv = RR("X") : cykd = RR("Y") : prvniPohyb = -1
                     ' With a repeat count the plunge depth is held in Q1: it starts at dCu and is
                     ' lowered by dK on each pass of the label. For example, dCu 0 and dK 0.2 give
                     ' -0.2, then -0.4, and so on.
@@ -476,7 +476,7 @@ Public Class Form1
                     ' The first rapid after a header retracts to velX, moves in XY, drops to velY
                     ' + dCu and then plunges at the feed. Later rapids only rise to the clearance
                     ' before moving.
-                    If Not Z = 0 Then
+                    If Not prvniPohyb = 0 Then
                         posunz = " L Z" + Format$(velX, "0.0")
                         pozice = pozice + 10
                         Print(1, Format$(pozice, "###"))
@@ -511,7 +511,7 @@ Public Class Form1
                         posunz = posunz.Replace(",", ".")
                         PrintLine(1, posunz)
 
-                        Z = 0
+                        prvniPohyb = 0
                     Else
                         posunz = " L Z" + Format$(velY + dCu, "0.0")
                         pozice = pozice + 10
@@ -583,7 +583,7 @@ Public Class Form1
         Dim RR As DataRow
         Dim posuv As Double
         Dim Celkem As Integer
-        Dim Z As Double
+        Dim prvniPohyb As Double
         Dim cyk As Integer
         Dim dK, dCu As Double
         Dim velX, velY As Double
@@ -605,7 +605,7 @@ Public Class Form1
         Dim posunz As String = ""
 
         pozice = 10
-        Z = 0
+        prvniPohyb = 0
         For cyk = 0 To Celkem
             RR = DTVdrahy(cyk).Row
             G = RR("g")
@@ -614,10 +614,10 @@ Public Class Form1
 
                 Case 101 : velX = RR("X") : velY = RR("Y")
                 Case 102 : dCu = RR("X") : dK = RR("Y")
-                Case 103 : posuv = RR("X") : Z = -1
+                Case 103 : posuv = RR("X") : prvniPohyb = -1
 
                 Case 0
-                    If Not Z = 0 Then
+                    If Not prvniPohyb = 0 Then
                         posunz = " G0 Z" + Format$(velX, "0.0")
                         pozice = pozice + 10
                         Print(1, "N" + Format$(pozice, "###"))
@@ -647,7 +647,7 @@ Public Class Form1
                         posunz = posunz.Replace(",", ".")
                         PrintLine(1, posunz)
 
-                        Z = 0
+                        prvniPohyb = 0
                     Else
                         posunz = " G0 Z" + Format$(velY + dCu, "0.0")
                         pozice = pozice + 10
