@@ -421,8 +421,6 @@ Public Class Form1
         PrintLine(1, "0  BEGIN PGM " + jmenoProgramu + " MM")
         PrintLine(1, "1  BLK FORM 0.1 Z X-300 Y-300 Z-60")
         PrintLine(1, "2  BLK FORM 0.2 X+300 Y+300 Z+30")
-        Celkem = 0
-        cyk = 0
         Celkem = DTVdrahy.Count - 1
 
         Dim posunz As String = ""
@@ -598,8 +596,6 @@ Public Class Form1
             PrintLine(1, "%")
             PrintLine(1, jmenoProgramu)
         End If
-        Celkem = 0
-        cyk = 0
         Celkem = DTVdrahy.Count - 1
 
         Dim posunz As String = ""
